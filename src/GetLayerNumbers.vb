@@ -19,6 +19,7 @@ Public Class GetLayerNumbers
         AddHandler btnOK.Click, AddressOf Me.btnButton_Click
         AddHandler btnCancel.Click, AddressOf Me.btnButton_Click
         AddHandler txtLayers.KeyPress, AddressOf Me.txtTB_KeyPress
+        AddHandler txtLayers.Enter, AddressOf Me.txtTextBox_Enter
     End Sub
 
     ''' <summary>

@@ -77,6 +77,7 @@ Partial Public Class LayerTable
         AddHandler dgLayersTable.Click, AddressOf dgLayerInfo_RowClick
         AddHandler dgLayersTable.CellClick, AddressOf dgLayerInfo_CellClick
         AddHandler dgLayersTable.CellDoubleClick, AddressOf dgLayerInfo_CellDoubleClick
+        AddHandler dgLayersTable.EditingControlShowing, AddressOf dgLayerInfo_EditingControlShowing
         AddHandler ctxMenuStrip.ItemClicked, AddressOf ctxMenu_Click
     End Sub
     ''' <summary>
@@ -91,10 +92,14 @@ Partial Public Class LayerTable
 
         Select Case btnButton.Name
             Case "btnAll"
-                For iCursor = 0 To (dgLayersTable.RowCount - 1)
-                    cintSelectedLayerNumbers.Add(iCursor + 1)
-                    dgLayersTable.SelectAll()
+                ' Selects the same 255 rows that Invert walks, whole rows, as a row click does.
+                cintSelectedLayerNumbers.Clear()
+                For iCursor = 0 To 254
+                    cintSelectedLayerNumbers.Add(iCursor)
+                    dgLayersTable.Rows(iCursor).Selected = True
                 Next
+                DetermineButtonEnableStatus()
+                DetermineContextMenuEnableStatus()
             Case "btnDelete"
                 cintSelectedLayerNumbers = GetSelectedRowIntegers()
                 strCursorString = ""
@@ -172,14 +177,7 @@ Partial Public Class LayerTable
                 frmPathLayerName.JobDirectory = strCurrentJobDirectoryName
                 Dim dlgResult As DialogResult = frmPathLayerName.ShowDialog()
                 If dlgResult = DialogResult.OK Then
-                    Dim strLayers As String = ""
-                    For intLayerCounter As Integer = 0 To (cintSelectedLayerNumbers.Count - 1)
-                        If strLayers = "" Then
-                            strLayers = (cintSelectedLayerNumbers(intLayerCounter) + 1).ToString
-                        Else
-                            strLayers = strLayers & ControlChars.Tab & (cintSelectedLayerNumbers(intLayerCounter) + 1).ToString
-                        End If
-                    Next
+                    Dim strLayers As String = GetSelectedLayerString()
                     ' Each dialog option maps to a mode code from 0 to 3, placed before the layer
                     ' list. For example, FullPath with rows 0 and 1 selected sends 3 Tab 1 Tab 2.
                     ' The reply is not checked, and the table is reloaded either way.
@@ -278,8 +276,19 @@ Partial Public Class LayerTable
             If dlgResult = DialogResult.OK Then
                 Dim intRowIndex As Integer = e.RowIndex
                 dgLayersTable.Rows(intRowIndex).Cells(2).Value = ofdOFD.FileName
+                ' The double click has put the cell in edit mode; its editor takes the new value too.
+                dgLayersTable.RefreshEdit()
                 Refresh()
             End If
+        End If
+    End Sub
+    Private Sub dgLayerInfo_EditingControlShowing(ByVal sender As Object, _
+        ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs)
+        ' Only the Type column edits with a combo box. The grid reuses its editing control, so the
+        ' handler is detached first to keep it attached once.
+        If TypeOf e.Control Is ComboBox Then
+            RemoveHandler CType(e.Control, ComboBox).SelectedIndexChanged, AddressOf dgLayersTableComboBox_SelectedIndexChanged
+            AddHandler CType(e.Control, ComboBox).SelectedIndexChanged, AddressOf dgLayersTableComboBox_SelectedIndexChanged
         End If
     End Sub
     Private Sub dgLayersTableComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
@@ -312,6 +321,22 @@ Partial Public Class LayerTable
             Case "tsmiCompact"
                 ' This reply is compared after Trim.
                 Dim strReply As String = CAMRequest(CAM_Request.Compact, String.Empty).Trim
+                If strReply = "OK" Then
+                    UpdateTableFromCAMMaster()
+                End If
+            Case "tsmiOrderLayersByBLayer"
+                Dim strReply As String = CAMRequest(CAM_Request.OrderLayersByBLayer, String.Empty).Trim
+                If strReply = "OK" Then
+                    UpdateTableFromCAMMaster()
+                End If
+            Case "tsmiCombineByBLayer"
+                Dim strReply As String = CAMRequest(CAM_Request.CombineByBLayer, String.Empty).Trim
+                If strReply = "OK" Then
+                    UpdateTableFromCAMMaster()
+                End If
+            Case "tsmiMoveDown"
+                ' The selected layers go as 1-based numbers separated by tabs, as Path sends them.
+                Dim strReply As String = CAMRequest(CAM_Request.MoveDown, GetSelectedLayerString()).Trim
                 If strReply = "OK" Then
                     UpdateTableFromCAMMaster()
                 End If
@@ -403,8 +428,9 @@ Partial Public Class LayerTable
             intSelectedColorIndex = frmSetColor.NewColorIndex
             ' The palette is sent to the host only when the dialog reports a change.
             If frmSetColor.ColorIndexValuesChanged = True Then
+                ' The dialog's collection can be this same one, so a new one takes the copy.
                 If cIndexColors.Count <> 0 Then
-                    cIndexColors.Clear()
+                    cIndexColors = New Collection(Of Color)
                 End If
                 For intcIndexColorsCounter As Integer = 0 To (frmSetColor.ColorIndexValues.Count - 1)
                     cIndexColors.Add(frmSetColor.ColorIndexValues(intcIndexColorsCounter))
@@ -417,6 +443,10 @@ Partial Public Class LayerTable
                 UpdateLayerColors()
             End If
         End If
+        ' A redraw here or in the restore replaced the rows, so the selection is read again.
+        cintSelectedLayerNumbers = GetSelectedRowIntegers()
+        DetermineButtonEnableStatus()
+        DetermineContextMenuEnableStatus()
     End Sub
     ''' <summary>
     ''' Rebuilds every row, so the grid selection is lost. Each ColorIndex must be a valid position
@@ -477,7 +507,8 @@ Partial Public Class LayerTable
             End If
             Dim cColor As Color = cIndexColors(iCursor)
             strColorIndexV7 = strNumber & ":" & ControlChars.Tab & "x" & cColor.R.ToString & ControlChars.Tab
-            strColorIndex = strColorIndex & "x" & cColor.G.ToString & ControlChars.Tab
+            If strColorIndex <> "" Then strColorIndex = strColorIndex & ControlChars.CrLf
+            strColorIndex = strColorIndex & strColorIndexV7 & "x" & cColor.G.ToString & ControlChars.Tab
             strColorIndex = strColorIndex & "x" & cColor.B.ToString
         Next
         Return strColorIndex
@@ -842,6 +873,20 @@ Partial Public Class LayerTable
         Return cintCollection
     End Function
     ''' <summary>
+    ''' The selected rows as 1-based layer numbers separated by tabs, in selection-list order.
+    ''' </summary>
+    Private Function GetSelectedLayerString() As String
+        Dim strLayers As String = ""
+        For intLayerCounter As Integer = 0 To (cintSelectedLayerNumbers.Count - 1)
+            If strLayers = "" Then
+                strLayers = (cintSelectedLayerNumbers(intLayerCounter) + 1).ToString
+            Else
+                strLayers = strLayers & ControlChars.Tab & (cintSelectedLayerNumbers(intLayerCounter) + 1).ToString
+            End If
+        Next
+        Return strLayers
+    End Function
+    ''' <summary>
     ''' Each CR-separated line is split on single spaces, and tokens 1, 3 and 5 are read as hex red,
     ''' green and blue. For example, FF gives 255 and 80 gives 128. Two spaces in a row create an
     ''' empty token and shift the positions.
@@ -1086,14 +1131,14 @@ Partial Public Class LayerTable
             Case "RestoreDefaultColorIndexValues"
                 Dim frmSetColor As SetLayerColor = CType(sender, SetLayerColor)
                 Dim strReply As String = CAMRequest(CAM_Request.RestoreDefaultColorIndexValues, String.Empty)
+                ' The palette is re-read from the host whatever the reply was.
+                cIndexColors = GetRGBMap()
                 If strReply.Trim = "OK" Then
                     frmSetColor.ColorIndexValues = cIndexColors
                     cLayerInfo = GetLayerInfoFromCAMMaster()
                     DrawTableContents(cLayerInfo)
                     DetermineButtonEnableStatus()
                 End If
-                ' The palette is re-read from the host whatever the reply was.
-                cIndexColors = GetRGBMap()
             Case Else
                 MessageBox.Show("Additional cases need to be handled in MainForm; " & _
                     "SetGCProperty_EventRaised_From_EditColorIndexValues;", "Alert to programmer!", MessageBoxButtons.OK, MessageBoxIcon.Error)
