@@ -104,10 +104,11 @@ Module CamMaster
             Case LayerTable.CAM_Request.OrderLayersByBLayer
                 ' The layers with a file name keep their places among themselves, sorted by board layer.
                 Dim lstOrdered As List(Of String()) = m_Layers.Where(Function(s) s(2) <> "").OrderBy(Function(s) CInt(s(1))).ToList
-                For intIndex As Integer = 254 To 0 Step -1
+                Dim intNext As Integer = 0
+                For intIndex As Integer = 0 To 254
                     If m_Layers(intIndex)(2) <> "" Then
-                        m_Layers(intIndex) = lstOrdered(lstOrdered.Count - 1)
-                        lstOrdered.RemoveAt(lstOrdered.Count - 1)
+                        m_Layers(intIndex) = lstOrdered(intNext)
+                        intNext += 1
                     End If
                 Next
             Case LayerTable.CAM_Request.CombineByBLayer
@@ -165,11 +166,11 @@ Module CamMaster
     ''' 3 puts the file name under the job folder. A relative name is taken from the job folder.
     ''' </summary>
     Private Function RewritePath(ByVal intMode As Integer, ByVal strName As String) As String
-        Dim strFullPath As String = Path.GetFullPath(Path.Combine(JobFolder(), strName))
         Select Case intMode
             Case 0
                 Return Path.GetFileName(strName)
             Case 1, 2
+                Dim strFullPath As String = Path.GetFullPath(Path.Combine(JobFolder(), strName))
                 Dim strFolder As String = If(intMode = 1, Environment.CurrentDirectory, JobFolder())
                 Dim uriFolder As New Uri(strFolder.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar)
                 Return Uri.UnescapeDataString(uriFolder.MakeRelativeUri(New Uri(strFullPath)).ToString).Replace("/"c, Path.DirectorySeparatorChar)
