@@ -204,7 +204,7 @@ Public Class LayerTableTests
             {frmTable.tsmiCombineByBLayer, LayerTable.CAM_Request.CombineByBLayer},
             {frmTable.tsmiCompact, LayerTable.CAM_Request.Compact}}
         For Each kvItem As KeyValuePair(Of ToolStripItem, LayerTable.CAM_Request) In dicItems
-            Raise(frmTable.ctxMenuStrip, "OnItemClicked", New ToolStripItemClickedEventArgs(kvItem.Key))
+            ClickMenuItem(frmTable, kvItem.Key)
             Assert.NotNull(host.LastArg(kvItem.Value))
             Assert.True(host.ReloadedAfter(kvItem.Value))
         Next

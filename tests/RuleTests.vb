@@ -20,7 +20,7 @@ Public Class LayerTableRuleTests
         Dim lstCaptions As New List(Of String)
         AnswerMessageBox(lstCaptions)
         Try
-            Raise(frmTable.ctxMenuStrip, "OnItemClicked", New ToolStripItemClickedEventArgs(frmTable.tsmiCompact))
+            ClickMenuItem(frmTable, frmTable.tsmiCompact)
         Catch ex As Exception
             ' The marker's colour index has no palette entry, so drawing it ends the reload.
         End Try
@@ -61,10 +61,10 @@ Public Class LayerTableRuleTests
         frmTable.btnReplicate.PerformClick()
         Assert.True(host.ReloadedAfter(LayerTable.CAM_Request.Replicate))
         host.Replies(LayerTable.CAM_Request.Compact) = " OK" & vbCrLf
-        Raise(frmTable.ctxMenuStrip, "OnItemClicked", New ToolStripItemClickedEventArgs(frmTable.tsmiCompact))
+        ClickMenuItem(frmTable, frmTable.tsmiCompact)
         Assert.True(host.ReloadedAfter(LayerTable.CAM_Request.Compact))
         host.Replies(LayerTable.CAM_Request.RenumberBoardLayers) = "OK "
-        Raise(frmTable.ctxMenuStrip, "OnItemClicked", New ToolStripItemClickedEventArgs(frmTable.tsmiRenumberBoardLayers))
+        ClickMenuItem(frmTable, frmTable.tsmiRenumberBoardLayers)
         Assert.False(host.ReloadedAfter(LayerTable.CAM_Request.RenumberBoardLayers))
     End Sub
 End Class

@@ -165,6 +165,13 @@ Friend Module UI
         Raise(frmTable.dgLayersTable, "OnClick", EventArgs.Empty)
     End Sub
 
+    ''' <summary>
+    ''' Clicks an item of the grid's context menu.
+    ''' </summary>
+    Friend Sub ClickMenuItem(ByVal frmTable As LayerTable, ByVal tsiItem As ToolStripItem)
+        Raise(frmTable.ctxMenuStrip, "OnItemClicked", New ToolStripItemClickedEventArgs(tsiItem))
+    End Sub
+
     Friend Function CellColor(ByVal frmTable As LayerTable, ByVal intRow As Integer) As Integer
         Return frmTable.dgLayersTable.Rows(intRow).Cells(7).Style.BackColor.ToArgb
     End Function
