@@ -20,6 +20,7 @@ Public Class GetLayerNumbers
         AddHandler btnCancel.Click, AddressOf Me.btnButton_Click
         AddHandler txtLayers.KeyPress, AddressOf Me.txtTB_KeyPress
         AddHandler txtLayers.Enter, AddressOf Me.txtTextBox_Enter
+        AddHandler txtLayers.TextChanged, AddressOf Me.DetermineButtonEnableStatus
     End Sub
 
     ''' <summary>
@@ -65,10 +66,6 @@ Public Class GetLayerNumbers
                 Beep()
                 kea.Handled = True
             End If
-        Else
-            ' KeyPress runs before the key is inserted, so TextLength here is the length before
-            ' this keystroke. Comma keys skip this call.
-            DetermineButtonEnableStatus()
         End If
     End Sub
 

@@ -76,11 +76,18 @@ Public Class LayerTableTests
         Dim host As New TestHost
         Dim frmTable As LayerTable = OpenTable(host)
         SelectRows(frmTable, 0)
+        Dim blnOkAfterDigit As Boolean, blnOkWhenEmpty As Boolean
         Answer(Of GetLayerNumbers)(Sub(frmNumbers)
+                                       TypeKey(frmNumbers.txtLayers, "9"c)
+                                       blnOkAfterDigit = frmNumbers.btnOK.Enabled
+                                       TypeKey(frmNumbers.txtLayers, ChrW(8))
+                                       blnOkWhenEmpty = frmNumbers.btnOK.Enabled
                                        frmNumbers.txtLayers.Text = "3-5,8"
                                        frmNumbers.btnOK.PerformClick()
                                    End Sub)
         frmTable.btnReplicate.PerformClick()
+        Assert.True(blnOkAfterDigit)
+        Assert.False(blnOkWhenEmpty)
         Assert.Equal("1" & vbTab & "3" & vbTab & "4" & vbTab & "5" & vbTab & " 8", host.LastArg(LayerTable.CAM_Request.Replicate))
         Assert.True(host.ReloadedAfter(LayerTable.CAM_Request.Replicate))
     End Sub

@@ -148,10 +148,17 @@ Friend Module UI
     End Function
 
     ''' <summary>
-    ''' Raises an event of a control as the user's mouse would, through its protected On... method.
+    ''' Raises an event of a control as the user's mouse or keyboard would, through its protected On... method or WndProc.
     ''' </summary>
-    Friend Sub Raise(ByVal ctlTarget As Object, ByVal strMethod As String, ByVal eaArgs As EventArgs)
+    Friend Sub Raise(ByVal ctlTarget As Object, ByVal strMethod As String, ByVal eaArgs As Object)
         ctlTarget.GetType.GetMethod(strMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctlTarget, New Object() {eaArgs})
+    End Sub
+
+    ''' <summary>
+    ''' Types one character into a control, as a key the user presses: its WM_CHAR message.
+    ''' </summary>
+    Friend Sub TypeKey(ByVal ctlTarget As Control, ByVal chKey As Char)
+        Raise(ctlTarget, "WndProc", Message.Create(ctlTarget.Handle, &H102, New IntPtr(AscW(chKey)), IntPtr.Zero))
     End Sub
 
     ''' <summary>
