@@ -263,9 +263,9 @@ Partial Public Class LayerTable
 
     Private Sub dgLayerInfo_CellDoubleClick(ByVal sender As Object, _
         ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
-        ' Column 2 is Name. The chosen file goes only into the grid cell and reaches the host when
-        ' OK saves.
-        If e.ColumnIndex = 2 Then
+        ' Column 2 is Name. RowIndex -1 is the header row, which is ignored. The chosen file goes
+        ' only into the grid cell and reaches the host when OK saves.
+        If e.ColumnIndex = 2 AndAlso e.RowIndex <> -1 Then
             Dim ofdOFD As New OpenFileDialog
             AssignFolderNames()
             ' An empty job directory leaves the file dialog's default start folder.
