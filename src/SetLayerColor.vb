@@ -427,13 +427,14 @@ Public Class SetLayerColor
         Return m_SelectedLayerNumbers
     End Function
     ''' <summary>
-    ''' This returns "OK" or "Error", and only the last element is checked for -1.
+    ''' This returns "OK" or "Error", and only the last element is checked for -1. Text of only
+    ''' reversed ranges, such as "5-3", adds no layer and returns "OK" with an empty collection.
     ''' </summary>
     Private Function SaveChangesAndExit() As String
         Dim strStatus As String = "OK"                  'Ret Value: "OK", "Error"
 
         m_SelectedLayerNumbers = PopulateSelectedLayerCollectionFromTextBox()
-        If m_SelectedLayerNumbers(m_SelectedLayerNumbers.Count - 1) = -1 Then
+        If m_SelectedLayerNumbers.Count <> 0 AndAlso m_SelectedLayerNumbers(m_SelectedLayerNumbers.Count - 1) = -1 Then
             Return "Error"
         End If
 

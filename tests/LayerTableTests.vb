@@ -150,6 +150,15 @@ Public Class LayerTableTests
         Assert.Equal(host.Palette(2).ToArgb, CellColor(frmTable, 1))
         ' The redraw cleared the selection, and the buttons follow it.
         Assert.False(frmTable.btnDelete.Enabled)
+        ' A reversed range alone adds no layer: OK closes the dialog and no colour changes.
+        Answer(Of SetLayerColor)(Sub(frmSetColor)
+                                     Raise(frmSetColor.lbl_4, "OnClick", EventArgs.Empty)
+                                     frmSetColor.txtApplyNewColorToLayers.Text = "5-3"
+                                     frmSetColor.btnOK.PerformClick()
+                                 End Sub)
+        Raise(frmTable.dgLayersTable, "OnCellClick", New DataGridViewCellEventArgs(7, 1))
+        Assert.Equal(host.Palette(2).ToArgb, CellColor(frmTable, 1))
+        Assert.Equal(host.Palette(9).ToArgb, CellColor(frmTable, 2))
     End Sub
 
     <Fact>
