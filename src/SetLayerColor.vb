@@ -150,6 +150,7 @@ Public Class SetLayerColor
                     SetColorIndexColors()
                     m_ColorIndexValuesChanged = True
                 End If
+                frmEditColorIndexValues.Dispose()
         End Select
 
 
