@@ -215,12 +215,14 @@ Public Class SetLayerColor
         If m_SelectedLayerNumbers.Count = 0 Then
             Return strGenerateSelectedLayerString
         End If
-        'Add a leading zero to numbers < 10. That required for a proper sort. "10" sorts before "2". Prepending all the numbers <10 "02" makes the sort result correctly
+        'Add leading zeros to numbers < 100. That required for a proper sort. "10" sorts before "2". Prepending all the numbers <10 "002" makes the sort result correctly
         Dim arrSortLayerNumbers(m_SelectedLayerNumbers.Count - 1) As String
-        ' With the zero padding, the string sort gives numeric order for values 0 to 99.
+        ' With the zero padding, the string sort gives numeric order for values 0 to 999.
         For i = 0 To (m_SelectedLayerNumbers.Count - 1)
             layerNumberTemp = m_SelectedLayerNumbers(i)
             If layerNumberTemp < 10 Then
+                strTemp = "00" & layerNumberTemp.ToString
+            ElseIf layerNumberTemp < 100 Then
                 strTemp = "0" & layerNumberTemp.ToString
             Else
                 strTemp = layerNumberTemp.ToString

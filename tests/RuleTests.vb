@@ -116,6 +116,7 @@ Public Class DialogRuleTests
     <InlineData("1 5 6 7", "2,6-8")>
     <InlineData("5 1", "2,6")>
     <InlineData("4", "5")>
+    <InlineData("98 99 100 120", "99-101,121")>
     Public Sub SelectedRowsShowAsOneBasedRuns(ByVal strRows As String, ByVal strShown As String)
         Dim frmSetColor As New SetLayerColor
         frmSetColor.SelectedLayerNumbers = New Collection(Of Integer)(strRows.Split(" "c).Select(Function(s) CInt(s)).ToList)
