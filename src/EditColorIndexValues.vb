@@ -32,8 +32,9 @@ Public Class EditColorIndexValues
 			Return m_ColorIndexValues
 		End Get
 		Set(ByVal value As Collections.ObjectModel.Collection(Of Drawing.Color))
-			' Assigning a new collection redraws the swatches at once.
-			m_ColorIndexValues = value
+			' A copy is kept, so Change edits reach the owner only through this getter. Assigning
+			' redraws the swatches at once.
+			m_ColorIndexValues = New Collections.ObjectModel.Collection(Of Drawing.Color)(New Collections.Generic.List(Of Drawing.Color)(value))
 			SetColorIndexColors()
 		End Set
 	End Property
@@ -99,8 +100,8 @@ Public Class EditColorIndexValues
 					' because the selected index is skipped, so the entry is rewritten with the
 					' same value.
 					If Not IsColorUnique(NewColorIndex) Then Exit Sub
-					' This writes straight into the collection the host assigned, because the
-					' setter keeps the reference. Cancel on this form does not undo it.
+					' This writes into the form's copy of the palette, so Cancel on this form
+					' leaves the host's collection as it was.
 					m_ColorIndexValues.Item(m_SelectedIndex) = NewColorIndex  'we only put the new color value into the ColorIndexValues
 					'collection. Actually changing the color index is for another part of the program (the host app) to do.
 					SetColorIndexColors()

@@ -184,6 +184,20 @@ Public Class LayerTableTests
         Assert.Equal("15:" & vbTab & "x240" & vbTab & "x15" & vbTab & "x15", strLines(15))
         Assert.Equal(cNew.ToArgb, CellColor(frmTable, 6))
         Assert.Equal(host.Palette(8).ToArgb, CellColor(frmTable, 7))
+        ' A change cancelled in the editor is neither sent nor drawn.
+        Answer(Of SetLayerColor)(Sub(frmSetColor)
+                                     Answer(Of EditColorIndexValues)(Sub(frmEdit)
+                                                                         AnswerCommonDialog(Sub(frmDialog) frmEdit.clrDialog.Color = Color.FromArgb(255, 4, 5, 6))
+                                                                         frmEdit.btnChange_8.PerformClick()
+                                                                         frmEdit.btnCancel.PerformClick()
+                                                                     End Sub)
+                                     frmSetColor.btnEditColorIndexValues.PerformClick()
+                                     Raise(frmSetColor.lbl_8, "OnClick", EventArgs.Empty)
+                                     frmSetColor.btnOK.PerformClick()
+                                 End Sub)
+        Raise(frmTable.dgLayersTable, "OnCellClick", New DataGridViewCellEventArgs(7, 7))
+        Assert.Equal(1, host.Ops.FindAll(Function(intOp) intOp = LayerTable.CAM_Request.SetRGBMap).Count)
+        Assert.Equal(host.Palette(8).ToArgb, CellColor(frmTable, 7))
     End Sub
 
     <Fact>
