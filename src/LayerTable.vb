@@ -274,8 +274,7 @@ Partial Public Class LayerTable
             End If
             Dim dlgResult As DialogResult = ofdOFD.ShowDialog()
             If dlgResult = DialogResult.OK Then
-                Dim intRowIndex As Integer = e.RowIndex
-                dgLayersTable.Rows(intRowIndex).Cells(2).Value = ofdOFD.FileName
+                dgLayersTable.Rows(e.RowIndex).Cells(2).Value = ofdOFD.FileName
                 ' The double click has put the cell in edit mode; its editor takes the new value too.
                 dgLayersTable.RefreshEdit()
                 Refresh()
@@ -292,12 +291,9 @@ Partial Public Class LayerTable
         End If
     End Sub
     Private Sub dgLayersTableComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
-        Dim cbModifiedComboBox As ComboBox = CType(sender, ComboBox)
         ' Commits the combo value into the cell at once instead of waiting for the cell to lose
         ' focus.
         dgLayersTable.CommitEdit(DataGridViewDataErrorContexts.Commit)
-        For iCursor As Integer = 0 To (dgLayersTable.SelectedCells.Count - 1)
-        Next
         DetermineButtonEnableStatus()
     End Sub
     ''' <summary>
@@ -305,7 +301,6 @@ Partial Public Class LayerTable
     ''' </summary>
     Private Sub ctxMenu_Click(ByVal sender As Object, _
         ByVal tsicea As System.Windows.Forms.ToolStripItemClickedEventArgs)
-        Dim ctxMenuStrip As ContextMenuStrip = CType(sender, ContextMenuStrip)
         Select Case tsicea.ClickedItem.Name
             Case "tsmiRenumberBoardLayers"
                 Try
@@ -497,7 +492,6 @@ Partial Public Class LayerTable
         'is defined for it in CAM_Master.
         Dim strColorIndex As String = ""
         Dim strColorIndexV7 As String = ""
-        Dim strColorIndexV8 As String = ""
         For iCursor As Integer = 0 To (cIndexColors.Count - 1)
             Dim strNumber As String = ""
             If iCursor < 10 Then
@@ -1126,7 +1120,6 @@ Partial Public Class LayerTable
     Private Sub SetLayerTableProperty_EventRaised_From_SetLayerColor(ByVal sender As Object, _
         ByVal e As SetLayerColor.SetLayersTableProperty_EventArgs)
         Dim strPropToSet As String = e.PropertyToSet
-        Dim valPropVal As Object = e.PropertyValue
         Select Case strPropToSet
             Case "RestoreDefaultColorIndexValues"
                 Dim frmSetColor As SetLayerColor = CType(sender, SetLayerColor)
