@@ -513,19 +513,19 @@ Partial Public Class LayerTable
     ''' A b c gives b c. A line with no space is used whole.
     ''' </summary>
     Private Sub AssignFolderNames()
-        Dim strTokPos As Integer = -1
+        Dim intTokPos As Integer = -1
         Dim strInfo() As String = CAMRequest(CAM_Request.GetFolderInfo, String.Empty).Split(Chr(13))
         If strInfo.GetUpperBound(0) > 0 Then
             strCurrentFolderDirectoryName = strInfo(0).Trim
-            strTokPos = strCurrentFolderDirectoryName.IndexOf(" "c)
-            If strTokPos <> -1 Then
-                strCurrentFolderDirectoryName = strCurrentFolderDirectoryName.Substring(strTokPos + 1)
+            intTokPos = strCurrentFolderDirectoryName.IndexOf(" "c)
+            If intTokPos <> -1 Then
+                strCurrentFolderDirectoryName = strCurrentFolderDirectoryName.Substring(intTokPos + 1)
             End If
-            strTokPos = -1
+            intTokPos = -1
             strCurrentJobDirectoryName = strInfo(1).Trim
-            strTokPos = strCurrentJobDirectoryName.IndexOf(" "c)
-            If strTokPos <> -1 Then
-                strCurrentJobDirectoryName = strCurrentJobDirectoryName.Substring(strTokPos + 1)
+            intTokPos = strCurrentJobDirectoryName.IndexOf(" "c)
+            If intTokPos <> -1 Then
+                strCurrentJobDirectoryName = strCurrentJobDirectoryName.Substring(intTokPos + 1)
             End If
         End If
     End Sub
