@@ -141,8 +141,7 @@ Public Class SetLayerColor
                 AddHandler frmEditColorIndexValues.SetLayersTableProperty_Event, AddressOf SetLayerTableProperty_EventRaised_From_EditColorIndexValues
                 frmEditColorIndexValues.ColorIndexValues = m_ColorIndexValues
                 frmEditColorIndexValues.SelectedIndex = m_CurrentColorIndex
-                Dim result As New DialogResult
-                result = frmEditColorIndexValues.ShowDialog
+                Dim result As DialogResult = frmEditColorIndexValues.ShowDialog
                 ' Only OK replaces the palette, redraws the swatches and sets
                 ' ColorIndexValuesChanged. Cancel leaves the palette and the flag untouched.
                 If result = Windows.Forms.DialogResult.OK Then
@@ -255,7 +254,7 @@ Public Class SetLayerColor
             layerNumberTemp = m_SelectedLayerNumbers(0) + 1     'Add 1 to go from 0 based count to 1 based layer numbers
             strGenerateSelectedLayerString = layerNumberTemp.ToString + _
                                              "," + _
-                                             (CType(m_SelectedLayerNumbers(1) + 1, Integer)).ToString
+                                             (m_SelectedLayerNumbers(1) + 1).ToString
             Return strGenerateSelectedLayerString
         End If
 
@@ -269,7 +268,7 @@ Public Class SetLayerColor
             Select Case i
                 Case 0
                     'Initialize variables at start of string generation.
-                    strGenerateSelectedLayerString = (CType(m_SelectedLayerNumbers(i) + 1, Integer)).ToString
+                    strGenerateSelectedLayerString = (m_SelectedLayerNumbers(i) + 1).ToString
                     LayerNumber = m_SelectedLayerNumbers(i)
                 Case m_SelectedLayerNumbers.Count - 1
                     LayerNumberSecondLast = LayerNumberLast
@@ -277,19 +276,19 @@ Public Class SetLayerColor
                     LayerNumber = m_SelectedLayerNumbers(i)
                     If LayerNumber - LayerNumberLast > 1 Then
                         If LayerNumberSecondLast <> 1000 Then
-                            strGenerateSelectedLayerString += "-" + (CType(LayerNumberLast + 1, Integer)).ToString + _
+                            strGenerateSelectedLayerString += "-" + (LayerNumberLast + 1).ToString + _
                                                             "," + _
-                                                            (CType(LayerNumber + 1, Integer)).ToString
+                                                            (LayerNumber + 1).ToString
                         Else
                             strGenerateSelectedLayerString += "," + _
-                                                            (CType(LayerNumber + 1, Integer)).ToString
+                                                            (LayerNumber + 1).ToString
                         End If
                     Else
                         If LayerNumberSecondLast <> 1000 Then
-                            strGenerateSelectedLayerString += "-" + (CType(LayerNumber + 1, Integer)).ToString
+                            strGenerateSelectedLayerString += "-" + (LayerNumber + 1).ToString
                         Else
                             strGenerateSelectedLayerString += "," + _
-                                                            (CType(LayerNumber + 1, Integer)).ToString
+                                                            (LayerNumber + 1).ToString
                         End If
                     End If
                 Case Else
@@ -298,12 +297,12 @@ Public Class SetLayerColor
                     LayerNumber = m_SelectedLayerNumbers(i)
                     If LayerNumber - LayerNumberLast > 1 Then
                         If LayerNumberSecondLast <> 1000 Then
-                            strGenerateSelectedLayerString += "-" + (CType(LayerNumberLast + 1, Integer)).ToString + _
+                            strGenerateSelectedLayerString += "-" + (LayerNumberLast + 1).ToString + _
                                                             "," + _
-                                                            (CType(LayerNumber + 1, Integer)).ToString
+                                                            (LayerNumber + 1).ToString
                         Else
                             strGenerateSelectedLayerString += "," + _
-                                                            (CType(LayerNumber + 1, Integer)).ToString
+                                                            (LayerNumber + 1).ToString
                         End If
                         'Must reinitialize the last and second last layer numbers at the start of each new chain.
                         LayerNumberLast = 1000
@@ -388,7 +387,6 @@ Public Class SetLayerColor
 
             Dim strTemp As String
             Dim intTemp As Integer
-            Dim exTemp As Exception
             Dim iTemp As Integer
             For i = 0 To intRangeSecondIndexInArray
                 strTemp = arrLayersFromTextBox(i).Trim
@@ -400,7 +398,6 @@ Public Class SetLayerColor
                     'Collect into collection the layernumber(s)
                     m_SelectedLayerNumbers.Add(intTemp)
                 Catch ex As Exception
-                    exTemp = ex
                     'Layer Range Case
                     'AN EXCEPTION MEANS THAT THIS IS A RANGE SPECIFIED
                     Try
