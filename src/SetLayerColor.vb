@@ -192,7 +192,7 @@ Public Class SetLayerColor
 #End Region
 
 #Region "Form Load Handlers"
-    Private Sub EditLayerColors_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub SetLayerColor_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         AddEventHandlers()
         ' This text doubles as the "no colour chosen" flag read during validation.
         lblNewColor.BackColor = System.Drawing.Color.White
@@ -326,7 +326,7 @@ Public Class SetLayerColor
         Dim strLayerTextBoxContent As String = ""
 
         Dim arrLayersFromTextBox() As String       'Holds the comma delimited values between a pair of , .
-        Dim intRangeSecondIndexInArray As Integer
+        Dim intLastIndexInArray As Integer
 
 
         'Must have Layer Numbers to be applied to
@@ -379,16 +379,16 @@ Public Class SetLayerColor
             End If
         Next
 
-        Dim rangeSecondValue = -1
+        Dim rangeFirstValue = -1
         If strLayerTextBoxContent <> "" Then
             arrLayersFromTextBox = strLayerTextBoxContent.Split(","c)         'Creates  array each of whose elements conatains either or both:
             '1. individual layer numbers, 2. Ranges of layer numbers.
-            intRangeSecondIndexInArray = arrLayersFromTextBox.GetUpperBound(0)
+            intLastIndexInArray = arrLayersFromTextBox.GetUpperBound(0)
 
             Dim strTemp As String
             Dim intTemp As Integer
             Dim iTemp As Integer
-            For i = 0 To intRangeSecondIndexInArray
+            For i = 0 To intLastIndexInArray
                 strTemp = arrLayersFromTextBox(i).Trim
                 ' A piece that CInt accepts is a single layer number. Any other piece is retried
                 ' as a range, so a failed conversion is the normal path for "3-5".
@@ -405,12 +405,12 @@ Public Class SetLayerColor
                         ' index 1 throws and the user sees that exception's text. An empty piece
                         ' from "1,,2" or a trailing comma ends here.
                         Dim arrLayerRange() As String = strTemp.Split(CChar("-"))
-                        rangeSecondValue = CInt(arrLayerRange(0).Trim)
-                        Dim rangeFirstValue As Integer = CInt(arrLayerRange(1).Trim)
+                        rangeFirstValue = CInt(arrLayerRange(0).Trim)
+                        Dim rangeSecondValue As Integer = CInt(arrLayerRange(1).Trim)
                         ' arrLayerRange(0) is the loop start and arrLayerRange(1) the end. When
                         ' the start is larger, the For loop runs zero times and the piece adds
                         ' nothing, with no message. Anything after a second hyphen is ignored.
-                        For iTemp = rangeSecondValue To rangeFirstValue
+                        For iTemp = rangeFirstValue To rangeSecondValue
                             'Add the layer numbers embedded in the range to the list 
                             m_SelectedLayerNumbers.Add(iTemp)
                         Next iTemp
@@ -493,10 +493,9 @@ Public Class SetLayerColor
                                                            ByVal e As EditColorIndexValues.SetLayersTableProperty_EventArgs)
 
 
-        Dim [cType] As String = e.PropertyToSet
-        Dim cValue As String = e.PropertyValue
+        Dim strPropToSet As String = e.PropertyToSet
 
-        Select Case [cType]
+        Select Case strPropToSet
             Case "RestoreDefaultColorIndexValues"
                 Dim frmEditColorIndexValues As EditColorIndexValues
                 ' RaiseEvent runs the owner's handlers before returning. Any palette they assign
