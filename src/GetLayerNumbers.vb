@@ -59,7 +59,6 @@ Public Class GetLayerNumbers
     ''' why the parser trims items and catches conversion errors.
     ''' </summary>
     Private Sub txtTB_KeyPress(ByVal sender As Object, ByVal kea As KeyPressEventArgs)
-        Dim newTB As TextBox = DirectCast(sender, TextBox)
         If (Char.IsNumber(kea.KeyChar) = False) AndAlso (Char.IsControl(kea.KeyChar) = False) AndAlso (kea.KeyChar <> "-") Then
 
             If (kea.KeyChar <> ",") AndAlso (kea.KeyChar <> CChar(vbCrLf)) Then
