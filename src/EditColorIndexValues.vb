@@ -95,14 +95,14 @@ Public Class EditColorIndexValues
 				Dim btnSelector() As String = ButtonClicked.Name.Split("_"c)
 				Try
 					m_SelectedIndex = CInt(btnSelector(1).Trim)
-					Dim NewColorIndex = GetNewColorIndex()
+					Dim NewColor = GetNewColor()
 					' A cancelled colour dialog returns the current colour. It passes this check
 					' because the selected index is skipped, so the entry is rewritten with the
 					' same value.
-					If Not IsColorUnique(NewColorIndex) Then Exit Sub
+					If Not IsColorUnique(NewColor) Then Exit Sub
 					' This writes into the form's copy of the palette, so Cancel on this form
 					' leaves the host's collection as it was.
-					m_ColorIndexValues.Item(m_SelectedIndex) = NewColorIndex  'we only put the new color value into the ColorIndexValues
+					m_ColorIndexValues.Item(m_SelectedIndex) = NewColor  'we only put the new color value into the ColorIndexValues
 					'collection. Actually changing the color index is for another part of the program (the host app) to do.
 					SetColorIndexColors()
 				Catch Ex As Exception
@@ -126,7 +126,7 @@ Public Class EditColorIndexValues
 
 
 #Region "Color Dialog Region"
-	Private Function GetNewColorIndex() As Drawing.Color
+	Private Function GetNewColor() As Drawing.Color
 		
 		
 		clrDialog.Color = m_ColorIndexValues.Item(m_SelectedIndex)
